@@ -18,18 +18,18 @@ Public Class InpNameDlg
     ''' Any rejected name leaves it open.
     ''' </summary>
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
-        Dim ss As String
-        ss = Trim(TextName.Text)
-        If ss = "" Then
+        Dim strName As String
+        strName = Trim(TextName.Text)
+        If strName = "" Then
             MsgBox("名前を入力してください", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "警告")
             Exit Sub
         End If
-        If (ss.IndexOf("/") <> -1) Or (ss.IndexOf("\") <> -1) Then
+        If (strName.IndexOf("/") <> -1) Or (strName.IndexOf("\") <> -1) Then
             MsgBox("無効な名前です", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "警告")
             Exit Sub
         End If
         ' The trimmed text is returned, so "  a  " comes back as "a".
-        m_Name = ss
+        m_Name = strName
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 

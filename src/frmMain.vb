@@ -40,8 +40,8 @@ Public Class frmMain
         m_strExDir = strDir
         Me.Text = strDir
         ListFiles.Items.Clear()
-        For Each ss As String In System.IO.Directory.GetFileSystemEntries(strDir)
-            ListFiles.Items.Add(System.IO.Path.GetFileName(ss))
+        For Each strPath As String In System.IO.Directory.GetFileSystemEntries(strDir)
+            ListFiles.Items.Add(System.IO.Path.GetFileName(strPath))
         Next
     End Sub
 

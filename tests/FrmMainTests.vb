@@ -17,8 +17,8 @@ Public Class FrmMainTests
     Private Shared Function NewDir(ParamArray names() As String) As String
         Dim strDir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(strDir)
-        For Each ss As String In names
-            File.WriteAllText(Path.Combine(strDir, ss), "")
+        For Each strName As String In names
+            File.WriteAllText(Path.Combine(strDir, strName), "")
         Next
         Return strDir
     End Function
@@ -122,15 +122,15 @@ Public Class FrmMainTests
     Public Sub InpNameDlg_RefusesEmptyNameAndSlashes()
         Dim dlg As New InpNameDlg
         dlg.Show()
-        For Each ss As String In {"  ", "a/b", "a\b"}
+        For Each strName As String In {"  ", "a/b", "a\b"}
             Dim bWarned As Boolean = False
             WhenOpen("MessageBoxForm", Sub(msg)
                                            bWarned = True
                                            msg.Close()
                                        End Sub)
-            dlg.TextName.Text = ss
+            dlg.TextName.Text = strName
             dlg.BtnOk.PerformClick()
-            Assert.True(bWarned, ss)
+            Assert.True(bWarned, strName)
             Assert.Equal(DialogResult.None, dlg.DialogResult)
         Next
     End Sub
